@@ -30,8 +30,8 @@ Public Class Global_asax
         Session.Timeout = 8 * 3600 / 60
     End Sub
 
-    Sub Session_OnEnd()
-        Response.Write("请重新登录！你上次登录时间为：" + Session("STARTIME"))
+    Sub Session_OnEnd(sender As Object, e As EventArgs)
+        System.Web.HttpContext.Current.Response.Write("请重新登录！你上次登录时间为：" + Session("STARTIME"))
     End Sub
 
 End Class
