@@ -31,7 +31,7 @@ Public Class Global_asax
     End Sub
 
     Sub Session_OnEnd(sender As Object, e As EventArgs)
-        System.Web.HttpContext.Current.Response.Write("请重新登录！你上次登录时间为：" + Session("STARTIME"))
+        System.Web.HttpContext.Current?.Response.Write("请重新登录！你上次登录时间为：" + Session("STARTIME"))
     End Sub
 
 End Class
