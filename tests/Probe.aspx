@@ -1,1 +1,1 @@
-<% foreach (string k in Session.Keys) Response.Write(k + "=" + Session[k].ToString() + ";"); Session.Abandon(); Response.Write(Session.Timeout); %>
+<% foreach (string k in Session.Keys) Response.Write(k + "=" + Session[k] + ";"); Session.Abandon(); Response.Write(Session.Timeout); %>
